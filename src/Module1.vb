@@ -21,7 +21,7 @@ Public Class RoboTXT
         End Function
 
         <Runtime.InteropServices.DllImport(dllpath, EntryPoint:="?GetPicture@TXT@@QAE_NHHHH@Z")> _
-        Public Shared Function GetPicture(ByVal IPa As Integer, ByVal IPb As Integer, ByVal IPc As Integer, ByVal IPd As Integer) As Boolean
+        Public Shared Function GetPicture(ByVal IPa As Integer, ByVal IPb As Integer, ByVal IPc As Integer, ByVal IPd As Integer) As <MarshalAs(UnmanagedType.I1)> Boolean
         End Function
     End Class
 

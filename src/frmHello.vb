@@ -260,7 +260,7 @@ Public Class frmHello
         Dim erg As Boolean = False
         On Error GoTo Err_Zeile
         oFS = New FileStream(Application.StartupPath + "\" + Dateiname, FileMode.Open, FileAccess.Read)
-        pbxCameraImage.Image = System.Drawing.Image.FromStream(oFS)
+        pbxCameraImage.Image = New Bitmap(System.Drawing.Image.FromStream(oFS))
         oFS.Close()
         erg = True
         Return erg
@@ -890,7 +890,8 @@ Err_Zeile:
         ' job action 8 get digital input all and check for bit 0 = 0
         If globJobActionID = 8 Then
             ' The watchdog is stopped while the belt check runs so it cannot queue another check.
-            ' It is re-armed below when bit 0 is 1, or by job 20 once a pallet has been stored.
+            ' It is re-armed below when bit 0 is 1, or by job 20 once a pallet has been stored,
+            ' unless operation was stopped meanwhile (the Stop button is enabled only while it runs).
             tmrJobWorker.Enabled = False
             tmrWatchDog.Enabled = False
             globJobActionID = 0
@@ -915,7 +916,7 @@ Err_Zeile:
             If oResult >= 2 Then oResult = oResult - 2
             If oResult >= 1 Then
                 oResult = oResult - 1
-                tmrWatchDog.Enabled = True
+                tmrWatchDog.Enabled = cmdStopOperation.Enabled
             Else
                 ' do a pricture when a new pallet is detected in front of reader 
                 NewJob_InwardsBelt()
@@ -1134,12 +1135,12 @@ Err_Zeile:
         End If
         ' job 20 store finished 
         If globJobActionID = 20 Then
-            ' Job 20 re-arms the watchdog, restarting the 8000 ms cycle of belt checks, so it must
-            ' be the last job of a storing sequence.
+            ' Job 20 re-arms the watchdog if operation was not stopped meanwhile, restarting the
+            ' 8000 ms cycle of belt checks, so it must be the last job of a storing sequence.
             tmrJobWorker.Enabled = False
             globJobActionID = 0
             ' activate new JobActionSet with watchdog timer 
-            tmrWatchDog.Enabled = True
+            tmrWatchDog.Enabled = cmdStopOperation.Enabled
             dgvJobList.Rows(0).Selected = True
             dgvJobList.Rows.Remove(dgvJobList.SelectedRows(0))
             Application.DoEvents()

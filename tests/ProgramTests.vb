@@ -180,6 +180,14 @@ Public Class ProgramTests
         Assert.That(CDate(row.Cells(3).Value), [Is].EqualTo(Now).Within(2).Minutes)
         Assert.AreEqual(20, Actions().Last())
         Assert.Contains("SetDigitalAll 1 10 2 9 127.0.0.1", LogLines())
+
+        ' Stopped before job 20 ends the sequence, no belt check follows it.
+        form.cmdStopOperation.PerformClick()
+        PumpUntil(Function() form.dgvJobList.RowCount = 0, 300)
+        Dim stopAt = Now.AddSeconds(10)
+        PumpUntil(Function() Now > stopAt, 15)
+        Assert.AreEqual(0, form.dgvJobList.RowCount)
+        Assert.AreEqual(1, LogLines().Count(Function(line) line.StartsWith("GetDigitalAll")))
     End Sub
 
     <Test>
@@ -202,9 +210,10 @@ Public Class ProgramTests
         Assert.AreEqual("GetDigitalAll 1 127.0.0.1", LogLines()(0))
         CollectionAssert.AreEqual({1}, Actions())
 
-        PumpUntil(Function() LogLines().Length = 2, 20)
+        ' Stopped while the next check is queued, that check is the last.
+        PumpUntil(Function() Actions().Contains(8), 20)
         form.cmdStopOperation.PerformClick()
-        Dim stopAt = Now.AddSeconds(12)
+        Dim stopAt = Now.AddSeconds(14)
         PumpUntil(Function() Now > stopAt, 15)
         Assert.AreEqual(2, LogLines().Length)
     End Sub

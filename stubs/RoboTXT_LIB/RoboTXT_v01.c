@@ -7,6 +7,7 @@
  *   RoboTXT_inputs.txt   the input word as a decimal number (bit 0 = 0: pallet at belt position 1)
  *   RoboTXT_camera.jpg   the picture the camera sees, copied to RoboTxtPic_<n>.jpg by GetPicture
  */
+#include <stdbool.h>
 #include <stdio.h>
 
 static int picture_no = 0;
@@ -45,8 +46,9 @@ unsigned int GetDigitalAll(int a, int b, int c, int d)
     return inputs;
 }
 
-/* The camera writes a new picture; without RoboTXT_camera.jpg there is none to take. */
-int GetPicture(int a, int b, int c, int d)
+/* The camera writes a new picture; without RoboTXT_camera.jpg there is none to take. Like the
+ * library's decorated name (_N) says, the answer is a one-byte bool. */
+bool GetPicture(int a, int b, int c, int d)
 {
     char name[40];
     char buffer[4096];
@@ -55,16 +57,16 @@ int GetPicture(int a, int b, int c, int d)
     (void)a; (void)b; (void)c; (void)d;
     in = fopen("RoboTXT_camera.jpg", "rb");
     if (in == NULL)
-        return 0;
+        return false;
     snprintf(name, sizeof name, "RoboTxtPic_%d.jpg", ++picture_no);
     out = fopen(name, "wb");
     if (out == NULL) {
         fclose(in);
-        return 0;
+        return false;
     }
     while ((n = fread(buffer, 1, sizeof buffer, in)) > 0)
         fwrite(buffer, 1, n, out);
     fclose(in);
     fclose(out);
-    return 1;
+    return true;
 }
