@@ -115,24 +115,24 @@ Public Class frmHello
         txtBarCodeResult.Text = ""
 
         'add new job to joblist for get picture from robotxt system 
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         globJobErrorRetry = 0
         dgvJobList.Rows.Add(globJobSequenceNo, 5, "waiting", "get picture from RoboTXT", 1000, Now())
 
         ' add new job for show new picture 
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 4, "waiting", "show new picture", 5000, Now())
 
         ' add new job for deleting all camera pictures from hard disk
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 3, "waiting", "delete all RoboTXT pictures on system", 3000, Now())
 
         'add new job for bar code retrieval from camera picture
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 7, "waiting", "analyse bar code from camera image", 3000, Now())
 
         ' add new job for pause
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 1, "waiting", "pause", 1000, Now())
 
         ' start the dispatcher to work off the job list 
@@ -1154,11 +1154,11 @@ Err_Zeile:
     ''' </summary>
     Private Sub NewJob_CheckBeltPos1()
         ' add new job to look for a pallet on the first belt position
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 8, "waiting", "look for pallet on conveyor belt position  1", 500, Now())
 
         ' add new job for pause
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 1, "waiting", "pause", 3000, Now())
 
         ' start the dispatcher to work off the job list 
@@ -1178,24 +1178,24 @@ Err_Zeile:
         txtBarCodeResult.Text = ""
 
         'add new job to joblist for get picture from robotxt system 
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         globJobErrorRetry = 0
         dgvJobList.Rows.Add(globJobSequenceNo, 5, "waiting", "get picture from RoboTXT", 1000, Now())
 
         ' add new job for show new picture 
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 4, "waiting", "show new picture", 5000, Now())
 
         ' add new job for deleting all camera pictures from hard disk
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 3, "waiting", "delete all RoboTXT pictures on system", 3000, Now())
 
         'add new job for bar code retrieval from camera picture
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 7, "waiting", "analyse bar code from camera image", 3000, Now())
 
         ' add new job for pause
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 1, "waiting", "pause", 1000, Now())
 
         ' start the dispatcher to work off the job list 
@@ -1205,11 +1205,11 @@ Err_Zeile:
 
     Private Sub NewJob_InwardsBelt()
         ' add new job to move the pallet on the belt to the bar code reader
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 9, "waiting", "move pallet on belt inwards to bar code reader", 500, Now())
 
         ' add new job for pause
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 1, "waiting", "pause", 3000, Now())
 
         Application.DoEvents()
@@ -1218,11 +1218,11 @@ Err_Zeile:
 
     Private Sub NewJob_InX()
         ' add new job to move the storage roboter inwards one X-position
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 10, "waiting", "move storage roboter inwards one X-position", 500, Now())
 
         ' add new job for pause
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 1, "waiting", "pause", 3000, Now())
 
         Application.DoEvents()
@@ -1231,11 +1231,11 @@ Err_Zeile:
 
     Private Sub NewJob_OutX()
         ' add new job to move the storage roboter outwards one X-position
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 11, "waiting", "move storage roboter outwards one X-position", 500, Now())
 
         ' add new job for pause
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 1, "waiting", "pause", 3000, Now())
 
         Application.DoEvents()
@@ -1244,11 +1244,11 @@ Err_Zeile:
 
     Private Sub NewJob_InY()
         ' add new job to move the storage roboter inwards one Y-position
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 12, "waiting", "move storage roboter inwards one Y-position", 500, Now())
 
         ' add new job for pause
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 1, "waiting", "pause", 3000, Now())
 
         Application.DoEvents()
@@ -1257,11 +1257,11 @@ Err_Zeile:
 
     Private Sub NewJob_OutY()
         ' add new job to move the storage roboter outwards one Y-position
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 13, "waiting", "move storage roboter outwards one Y-position", 500, Now())
 
         ' add new job for pause
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 1, "waiting", "pause", 3000, Now())
 
         Application.DoEvents()
@@ -1270,11 +1270,11 @@ Err_Zeile:
 
     Private Sub NewJob_InZ()
         ' add new job to move the storage roboter inwards one Z-position
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 14, "waiting", "move storage roboter inwards one Z-position", 500, Now())
 
         ' add new job for pause
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 1, "waiting", "pause", 3000, Now())
 
         Application.DoEvents()
@@ -1283,11 +1283,11 @@ Err_Zeile:
 
     Private Sub NewJob_OutZ()
         ' add new job to move the storage roboter outwards one Z-position
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 15, "waiting", "move storage roboter outwards one Z-position", 500, Now())
 
         ' add new job for pause
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 1, "waiting", "pause", 3000, Now())
 
         Application.DoEvents()
@@ -1296,11 +1296,11 @@ Err_Zeile:
 
     Private Sub NewJob_LiftY()
         ' add new job to move the storage roboter inwards and lift the Y-position
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 16, "waiting", "move storage roboter inwards and lift Y-position", 500, Now())
 
         ' add new job for pause
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 1, "waiting", "pause", 3000, Now())
 
         Application.DoEvents()
@@ -1309,11 +1309,11 @@ Err_Zeile:
 
     Private Sub NewJob_InwardsBeltTime()
         ' add new job to move the pallet on the belt to the storage roboter
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 17, "waiting", "move pallet on belt inwards to storage roboter", 500, Now())
 
         ' add new job for pause
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 1, "waiting", "pause", 3000, Now())
 
         Application.DoEvents()
@@ -1322,11 +1322,11 @@ Err_Zeile:
 
     Private Sub NewJob_OutwardsBelt()
         ' add new job to move the pallet on the belt outwards
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 18, "waiting", "move pallet on belt outwards", 500, Now())
 
         ' add new job for pause
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 1, "waiting", "pause", 3000, Now())
 
         Application.DoEvents()
@@ -1338,7 +1338,7 @@ Err_Zeile:
     ''' </summary>
     Private Sub NewJob_AddInventory()
         ' add new job to add the new article to the inventory
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 19, "waiting", "add new article to inventory", 500, Now())
 
         Application.DoEvents()
@@ -1347,7 +1347,7 @@ Err_Zeile:
 
     Private Sub NewJob_StoreFinished()
         ' add new job to finish the storing operation
-        globJobSequenceNo = Convert.ToUInt64(globJobSequenceNo + 1)
+        globJobSequenceNo = globJobSequenceNo + 1
         dgvJobList.Rows.Add(globJobSequenceNo, 20, "waiting", "new article in warehouse, operation finished", 500, Now())
 
         Application.DoEvents()
