@@ -963,12 +963,7 @@ Err_Zeile:
             ' away.
             tmrJobWorker.Enabled = False
             globJobActionID = 0
-            Dim x As Int32 = 0
-            x = x + 1
-            Dim bs As Int32 = 10
-            Dim ba As Int32 = 2
-            Dim bn As Int32 = 9
-            oResult = RoboTXT.TXT.SetDigitalAll(x, bs, ba, bn, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
+            oResult = RoboTXT.TXT.SetDigitalAll(1, 10, 2, 9, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
             dgvJobList.Rows(0).Selected = True
             dgvJobList.Rows.Remove(dgvJobList.SelectedRows(0))
 
@@ -979,12 +974,7 @@ Err_Zeile:
         If globJobActionID = 10 Then
             tmrJobWorker.Enabled = False
             globJobActionID = 0
-            Dim x As Int32 = 0
-            x = x + 8
-            Dim bs As Int32 = 10
-            Dim ba As Int32 = 3
-            Dim bn As Int32 = 9
-            oResult = RoboTXT.TXT.SetDigitalAll(x, bs, ba, bn, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
+            oResult = RoboTXT.TXT.SetDigitalAll(8, 10, 3, 9, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
             dgvJobList.Rows(0).Selected = True
             dgvJobList.Rows.Remove(dgvJobList.SelectedRows(0))
 
@@ -997,12 +987,7 @@ Err_Zeile:
         If globJobActionID = 11 Then
             tmrJobWorker.Enabled = False
             globJobActionID = 0
-            Dim x As Int32 = 0
-            x = x + 4
-            Dim bs As Int32 = 10
-            Dim ba As Int32 = 3
-            Dim bn As Int32 = 9
-            oResult = RoboTXT.TXT.SetDigitalAll(x, bs, ba, bn, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
+            oResult = RoboTXT.TXT.SetDigitalAll(4, 10, 3, 9, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
             dgvJobList.Rows(0).Selected = True
             dgvJobList.Rows.Remove(dgvJobList.SelectedRows(0))
             Application.DoEvents()
@@ -1012,12 +997,7 @@ Err_Zeile:
         If globJobActionID = 12 Then
             tmrJobWorker.Enabled = False
             globJobActionID = 0
-            Dim x As Int32 = 0
-            x = x + 16
-            Dim bs As Int32 = 10
-            Dim ba As Int32 = 4
-            Dim bn As Int32 = 9
-            oResult = RoboTXT.TXT.SetDigitalAll(x, bs, ba, bn, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
+            oResult = RoboTXT.TXT.SetDigitalAll(16, 10, 4, 9, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
             dgvJobList.Rows(0).Selected = True
             dgvJobList.Rows.Remove(dgvJobList.SelectedRows(0))
             Application.DoEvents()
@@ -1027,12 +1007,7 @@ Err_Zeile:
         If globJobActionID = 13 Then
             tmrJobWorker.Enabled = False
             globJobActionID = 0
-            Dim x As Int32 = 0
-            x = x + 32
-            Dim bs As Int32 = 10
-            Dim ba As Int32 = 4
-            Dim bn As Int32 = 9
-            oResult = RoboTXT.TXT.SetDigitalAll(x, bs, ba, bn, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
+            oResult = RoboTXT.TXT.SetDigitalAll(32, 10, 4, 9, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
             dgvJobList.Rows(0).Selected = True
             dgvJobList.Rows.Remove(dgvJobList.SelectedRows(0))
 
@@ -1043,12 +1018,7 @@ Err_Zeile:
         If globJobActionID = 14 Then
             tmrJobWorker.Enabled = False
             globJobActionID = 0
-            Dim x As Int32 = 0
-            x = x + 128
-            Dim bs As Int32 = 10
-            Dim ba As Int32 = 5
-            Dim bn As Int32 = 9
-            oResult = RoboTXT.TXT.SetDigitalAll(x, bs, ba, bn, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
+            oResult = RoboTXT.TXT.SetDigitalAll(128, 10, 5, 9, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
             dgvJobList.Rows(0).Selected = True
             dgvJobList.Rows.Remove(dgvJobList.SelectedRows(0))
 
@@ -1059,12 +1029,7 @@ Err_Zeile:
         If globJobActionID = 15 Then
             tmrJobWorker.Enabled = False
             globJobActionID = 0
-            Dim x As Int32 = 0
-            x = x + 64
-            Dim bs As Int32 = 10
-            Dim ba As Int32 = 5
-            Dim bn As Int32 = 9
-            oResult = RoboTXT.TXT.SetDigitalAll(x, bs, ba, bn, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
+            oResult = RoboTXT.TXT.SetDigitalAll(64, 10, 5, 9, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
             dgvJobList.Rows(0).Selected = True
             dgvJobList.Rows.Remove(dgvJobList.SelectedRows(0))
 
@@ -1076,12 +1041,7 @@ Err_Zeile:
         If globJobActionID = 16 Then
             tmrJobWorker.Enabled = False
             globJobActionID = 0
-            Dim x As Int32 = 0
-            x = x + 16
-            Dim bs As Int32 = 1
-            Dim ba As Int32 = 9
-            Dim bn As Int32 = 9
-            oResult = RoboTXT.TXT.SetDigitalAll(x, bs, ba, bn, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
+            oResult = RoboTXT.TXT.SetDigitalAll(16, 1, 9, 9, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
             dgvJobList.Rows(0).Selected = True
             dgvJobList.Rows.Remove(dgvJobList.SelectedRows(0))
 
@@ -1092,12 +1052,7 @@ Err_Zeile:
         If globJobActionID = 17 Then
             tmrJobWorker.Enabled = False
             globJobActionID = 0
-            Dim x As Int32 = 0
-            x = x + 1
-            Dim bs As Int32 = 2
-            Dim ba As Int32 = 9
-            Dim bn As Int32 = 9
-            oResult = RoboTXT.TXT.SetDigitalAll(x, bs, ba, bn, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
+            oResult = RoboTXT.TXT.SetDigitalAll(1, 2, 9, 9, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
             dgvJobList.Rows(0).Selected = True
             dgvJobList.Rows.Remove(dgvJobList.SelectedRows(0))
 
@@ -1108,12 +1063,7 @@ Err_Zeile:
         If globJobActionID = 18 Then
             tmrJobWorker.Enabled = False
             globJobActionID = 0
-            Dim x As Int32 = 0
-            x = x + 2
-            Dim bs As Int32 = 5
-            Dim ba As Int32 = 1
-            Dim bn As Int32 = 9
-            oResult = RoboTXT.TXT.SetDigitalAll(x, bs, ba, bn, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
+            oResult = RoboTXT.TXT.SetDigitalAll(2, 5, 1, 9, globIntIpAndresseA, globIntIpAndresseB, globIntIpAndresseC, globIntIpAndresseD)
             dgvJobList.Rows(0).Selected = True
             dgvJobList.Rows.Remove(dgvJobList.SelectedRows(0))
 
