@@ -626,8 +626,7 @@ Err_Zeile:
         msgContent = msgContent & dgvInventory.Rows(dgvInventory.SelectedCells(0).RowIndex).Cells(3).Value & vbCrLf
         CurrMoveOutPos = dgvInventory.Rows(dgvInventory.SelectedCells(0).RowIndex).Cells(2).Value
         msgResult = MsgBox(msgContent, MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, "move out a stored article from the warehouse")
-        ' MsgBox returns 1 for OK.
-        If msgResult = 1 Then
+        If msgResult = MsgBoxResult.Ok Then
             ' stop automatic process
             tmrWatchDog.Enabled = False
             cmdStartOperation.Enabled = True
