@@ -174,7 +174,7 @@ Public Class frmHello
         ' function to search StorageSequence from frist to last, if one position is free than an equal position in inventory databank
         ' provided free position from StorageSequence as string
         ' if every position of StorageSequence is occupied, consider if storage is full 
-        Dim intStorSeqPos, intStorSeqMax, intInvPos As Int32
+        Dim intStorSeqPos, intInvPos As Int32
         Dim strResult As Object = "00"
         Dim flagStorOb As Boolean
 
@@ -368,8 +368,8 @@ Err_Zeile:
         Dim intHelpIndex As Integer
         Dim varErgebnis As Object
         Dim strerg1, strerg2, strerg3, strerg4, strcodeline As String
-        Dim intColorProcent, xflt As Single
-        Dim x, z, i, r, c, cr, cg, cb, cw, ii, xi, rowNumber, columnNumber As Int32
+        Dim xflt As Single
+        Dim x, i, r, c, cr, cg, cb, cw, ii, rowNumber, columnNumber As Int32
         Dim pix(330, 25) As Int32
         Dim count(25) As Int32
         Dim c1, c2 As Color
@@ -786,8 +786,7 @@ Err_Zeile:
         End If
 
         Dim oResult As Object
-        Dim Dateiname As String
-        Dim ii, intMsgResult As Int32
+        Dim ii As Int32
         Dim dirInfo As System.IO.DirectoryInfo
         Dim resFileArray() As System.IO.FileInfo
         ' find actual action to be done in sequence array list global integer 
@@ -814,7 +813,6 @@ Err_Zeile:
             resFileArray = dirInfo.GetFiles("RoboTxtPic_*.jpg")
             ' call filedelete procedure on all found pictures
             For ii = 0 To resFileArray.Length - 1
-                Dateiname = resFileArray(ii).Name
                 resFileArray(ii).Delete()
             Next ii
             dgvJobList.Rows(0).Selected = True
