@@ -140,7 +140,7 @@ Public Class frmHello
         tmrJobDispatcher.Enabled = True
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmHello_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = "RoboTXT warehousing " & Application.ProductVersion _
             & " [freeware for non commercial use] " & Application.CompanyName
         globJobSequenceNo = 0
